@@ -1,0 +1,57 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents txtFTPServerMaxUsers As System.Windows.Forms.TextBox
+    Friend WithEvents chkFTPServerShowRootSpace As System.Windows.Forms.CheckBox
+    Friend WithEvents txtFTPServerPasvPortEnd As System.Windows.Forms.TextBox
+    Friend WithEvents txtFTPServerPasvPortStart As System.Windows.Forms.TextBox
+    Friend WithEvents txtFTPServerPort As System.Windows.Forms.TextBox
+    Friend WithEvents chkFTPServerEnabled As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFTPServerAllowBoost As System.Windows.Forms.CheckBox
+    Friend WithEvents pgQuickStart As System.Windows.Forms.TabPage
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents chkLeftTrigger As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRightTrigger As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAbutton As System.Windows.Forms.CheckBox
+    Friend WithEvents chkBButton As System.Windows.Forms.CheckBox
+    Friend WithEvents chkXButton As System.Windows.Forms.CheckBox
+    Friend WithEvents chkYButton As System.Windows.Forms.CheckBox
+    Friend WithEvents txtRightTrigger As System.Windows.Forms.TextBox
+    Friend WithEvents txtAButton As System.Windows.Forms.TextBox
+    Friend WithEvents txtBButton As System.Windows.Forms.TextBox
+    Friend WithEvents txtXButton As System.Windows.Forms.TextBox
+    Friend WithEvents txtYButton As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkDriveMountFDrive As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDriveMountGDrive As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents optKeyboardxbftp As System.Windows.Forms.RadioButton
+    Friend WithEvents optKeyboardXBTOOLBOX As System.Windows.Forms.RadioButton
+    Friend WithEvents txtIRRemoteSensitivity As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtWindowTransparency As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents optIdleOff As System.Windows.Forms.RadioButton
+    Friend WithEvents optIdleGreen As System.Windows.Forms.RadioButton
+    Friend WithEvents optIdleRed As System.Windows.Forms.RadioButton
+    Friend WithEvents optIdleOrange As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents optBusyOrange As System.Windows.Forms.RadioButton
+    Friend WithEvents optBusyRed As System.Windows.Forms.RadioButton
+    Friend WithEvents optBusyGreen As System.Windows.Forms.RadioButton
+    Friend WithEvents optBusyOff As System.Windows.Forms.RadioButton
+    Friend WithEvents pgPreferences As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtScreensaverDelay As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents chkScreenSaverEnabled As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents optAPODRandom As System.Windows.Forms.RadioButton
+    Friend WithEvents chkAPODExplaination As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAPODEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents optAPODStatic As System.Windows.Forms.RadioButton
+End Class

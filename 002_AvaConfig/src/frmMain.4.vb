@@ -1,0 +1,13 @@
+Imports Avalon.XboxFTP
+Imports System.Net.Sockets
+Imports Avalon.XboxManagement
+Partial Public Class frmMain
+    
+    Inherits System.Windows.Forms.Form
+    
+
+#Region " Windows Form Designer generated code "
+
+
+#End Region
+End Class
