@@ -27,6 +27,7 @@ Partial Public Class frmMain
             ' Children are keyed by ID. The same ID goes into the TreeNode Tag, which later links
             ' the TreeView node back to this model node.
             objCurrentLauncherNode.ChildNodes.Add(objNewLauncherNode, objNewLauncherNode.ID)
+            objNewLauncherNode.ParentNode = objCurrentLauncherNode
             objCurrentNode.Tag = objNewLauncherNode.ID
 
             Me.tvLauncherItems.SelectedNode = objCurrentNode
