@@ -204,13 +204,12 @@ namespace Weltera
 		// 
 		// Show()
 		// 
-		// Fires cmdRefresh().  This was necessary because simply putting the refresh
-		// call in the constructor caused it fire too soon.
+		// Shows the form modally; the first refresh is fired from Load, once the
+		// connection found event is hooked up, so no early answer is lost.
 		// 
 		//*********************************************************************
 		public void Show(Form Owner)
 		{
-			cmdRefresh_Click(this, null);
 			ShowDialog(Owner);
 		}
 
@@ -302,12 +301,13 @@ namespace Weltera
 		// frmDetectAvaBoxes_Load()
 		// 
 		// When the form is loaded, his routine hooks up the connection found
-		// event in the AvaTools object.
+		// event in the AvaTools object, then fires cmdRefresh().
 		// 
 		//*********************************************************************
 		private void frmDetectAvaBoxes_Load(object sender, System.EventArgs e)
 		{
 			avaDetectTool.OnConnectionFound +=new AvaTools.ConnectionFoundEventHandler(ConnectionFound);			
+			cmdRefresh_Click(this, null);
 		}
 
 

@@ -29,12 +29,13 @@ Public Class clsShoutcastTree
   Private mNodeCollection As Collection
 
   ''' <summary>
-  ''' Nodes are added to the given tree without clearing it, but the lookup collection is
-  ''' replaced, so IDs from an earlier load no longer resolve.
+  ''' The tree and the lookup collection are both replaced, so every node shown resolves by its
+  ''' ID.
   ''' </summary>
   Public Sub LoadTree(ByVal tvTree As Windows.Forms.TreeView, ByVal strXMLFilePath As String)
     Try
       mNodeCollection = New Collection
+      tvTree.Nodes.Clear()
 
       Dim oXML As System.Xml.XmlDataDocument = New System.Xml.XmlDataDocument
       Dim oXMLShoutcast As System.Xml.XmlNode
