@@ -1,3 +1,5 @@
+using System.Drawing;
+using System.Resources;
 using System.Threading;
 using Xunit;
 
@@ -5,6 +7,12 @@ namespace Weltera.Tests
 {
 	public class AvaToolsTests
 	{
+		[Fact]
+		public void DetectionWindowIconResolves()
+		{
+			Assert.IsType<Icon>(new ResourceManager(typeof(frmDetectAvaBoxes)).GetObject("$this.Icon"));
+		}
+
 		[Fact]
 		public void PingFindsTheConsoleAndParsesItsAnswer()
 		{
