@@ -66,7 +66,9 @@ Public Class LauncherTests
     Public Sub NewItemUnderAListCanBeDraggedToTheRoot()
         Dim form As New frmMain
         Dim launcher As clsLauncher = CType(FieldOf(form, "mobjLauncher"), clsLauncher)
-        launcher.LoadNodeTree(LoadDefaultMenuNode())
+        Dim doc As New clsConfigDoc
+        Assert.True(doc.LoadXML("default.xml"))
+        launcher.LoadNodeTree(doc.MenuXMLRootNode)
         launcher.RefreshTreeView(form.tvLauncherItems)
         Dim games As TreeNode = form.tvLauncherItems.Nodes(0).Nodes(2)
         form.tvLauncherItems.SelectedNode = games
@@ -82,10 +84,4 @@ Public Class LauncherTests
         Assert.Equal(5, launcher.RootNode.ChildNodes.Count)
         form.Dispose()
     End Sub
-
-    Private Function LoadDefaultMenuNode() As XmlNode
-        Dim doc As New clsConfigDoc
-        Assert.True(doc.LoadXML("default.xml"))
-        Return doc.MenuXMLRootNode
-    End Function
 End Class
