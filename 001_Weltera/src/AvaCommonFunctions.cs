@@ -95,11 +95,11 @@ namespace Weltera
 
 			try 
 			{ 
-				// A failure here returns without calling Close on the open client.
 				ftp.ChangeDir(strRemotePath);
 			}
 			catch (Exception)
 			{
+				ftp.Close();
 				return FTPExceptionConstants.FTP_EXCEPTION_UNABLE_TO_CHANGE_DIRS;
 			}
 
@@ -115,6 +115,7 @@ namespace Weltera
 			}
 			catch (Exception)
 			{
+				ftp.Close();
 				return FTPExceptionConstants.FTP_EXCEPTION_UNABLE_TO_UPLOAD_FILE;
 			}
 
@@ -196,6 +197,7 @@ namespace Weltera
 			} 
 			catch (Exception) 
 			{
+				ftp.Close();
 				return FTPExceptionConstants.FTP_EXCEPTION_UNABLE_TO_CHANGE_DIRS;
 			}
 
@@ -216,6 +218,7 @@ namespace Weltera
 			} 
 			catch (Exception) 
 			{
+				ftp.Close();
 				return FTPExceptionConstants.FTP_EXCEPTION_UNABLE_TO_CREATE_TEMP_FILE;
 			}
 

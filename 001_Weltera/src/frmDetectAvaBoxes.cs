@@ -60,6 +60,8 @@ namespace Weltera
 			if (disposing && components != null) {
 				components.Dispose();
 			}
+			if (disposing)
+				timeoutTimer.Dispose();
 			base.Dispose(disposing);
 		}
 
@@ -415,6 +417,7 @@ namespace Weltera
 		//*********************************************************************
 		private void Cleanup()
 		{
+			timeoutTimer.Enabled = false;
 			avaDetectTool.StopListening();
 			avaDetectTool.Dispose();
 			avaDetectTool = null;
