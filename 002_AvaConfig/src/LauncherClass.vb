@@ -50,9 +50,9 @@ Public Class clsLauncherNode
       Dim strXML As String
       Select Case Me.Type
         Case sLauncherNodeType.sltItemPreset
-          strXML = "<item name=""" & Me.Name.Trim & """ function=""" & Me.FunctionName.Trim & """ />" & vbNewLine
+          strXML = "<item name=""" & System.Security.SecurityElement.Escape(Me.Name.Trim) & """ function=""" & System.Security.SecurityElement.Escape(Me.FunctionName.Trim) & """ />" & vbNewLine
         Case sLauncherNodeType.sltItemXBE
-          strXML = "<item name=""" & Me.Name.Trim & """ path=""" & Me.Path.Location.Trim & """ />" & vbNewLine
+          strXML = "<item name=""" & System.Security.SecurityElement.Escape(Me.Name.Trim) & """ path=""" & System.Security.SecurityElement.Escape(Me.Path.Location.Trim) & """ />" & vbNewLine
         Case sLauncherNodeType.sltPath
           strXML = "<path"
             ' Only a scan level of 2 writes an attribute. Any other value gives a bare path
@@ -60,9 +60,9 @@ Public Class clsLauncherNode
             If Path.ScanLevel = 2 Then
               strXML &= " scanlevel=""2"""
             End If
-          strXML  &=  ">" & Me.Path.Location.ToString.Trim & "</path>" & vbNewLine
+          strXML  &=  ">" & System.Security.SecurityElement.Escape(Me.Path.Location.ToString.Trim) & "</path>" & vbNewLine
         Case sLauncherNodeType.sltList
-          strXML = "<list name=""" & Me.Name & """>" & vbNewLine
+          strXML = "<list name=""" & System.Security.SecurityElement.Escape(Me.Name) & """>" & vbNewLine
           If Me.ChildNodes.Count > 0 Then
             For Each node As clsLauncherNode In Me.ChildNodes
               strXML &= node.GetNodeAsXML()

@@ -57,6 +57,7 @@ End Enum
                 ' stay separate from the working document.
                 mobjXMLOriginalDoc = CType(mobjXMLConfigDoc.Clone, XmlDataDocument)
                 mblnIsDocLoaded = True
+                mblnIsModified = False
                 Return True
             Catch excp As Exception
                 mblnIsDocLoaded = False
@@ -123,8 +124,10 @@ End Enum
                 ' Restores a copy, so further edits never reach the snapshot.
                 mobjXMLConfigDoc = CType(mobjXMLOriginalDoc.Clone, XmlDataDocument)
                 mblnIsModified = False
+                Return True
             Catch excp As Exception
                 MsgBox(excp.Message, MsgBoxStyle.Critical)
+                Return False
             End Try
         End Function
 

@@ -2067,7 +2067,7 @@ Partial Public Class frmMain
 		'mniSaveAs
 		'
 		Me.mniSaveAs.Index = 3
-		Me.mniSaveAs.Shortcut = System.Windows.Forms.Shortcut.CtrlA
+		Me.mniSaveAs.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftS
 		Me.mniSaveAs.Text = "Save &As..."
 		'
 		'mniSaveSettingsToXBOX
@@ -2107,7 +2107,7 @@ Partial Public Class frmMain
 		'mniExit
 		'
 		Me.mniExit.Index = 8
-		Me.mniExit.Shortcut = System.Windows.Forms.Shortcut.CtrlX
+		Me.mniExit.Shortcut = System.Windows.Forms.Shortcut.CtrlQ
 		Me.mniExit.Text = "E&xit"
 		'
 		'MenuItem2

@@ -102,7 +102,7 @@ Partial Public Class frmMain
                     mobjLauncher.RefreshTreeView(tvLauncherItems)
 
                     'load the shoutcast.xml config file
-                    mobjSC.LoadTree(tvShoutcast, STR_SHOUTCAST_FILENAME)
+                    mobjSC.LoadTree(tvShoutcast, g_AppSettings.GetEXEPath() + STR_SHOUTCAST_FILENAME)
 
 
                     'clear all changed flags and update ui
@@ -152,11 +152,10 @@ Partial Public Class frmMain
                 'if there is no doc loaded then we can't populate the form...
                 cboLanguage.SelectedItem = mobjConfigClass.GetElementValue("language")
                 txtSkinName.Text = mobjConfigClass.GetAttributeValue("skin", "name")
-                txtSNTPIPAddress.Text = mobjConfigClass.GetElementValue("server")
-                txtSNTPPort.Text = mobjConfigClass.GetElementValue("port")
-                ' CDbl throws on an empty or non-numeric attribute. The Catch below then reports
-                ' it, and every control after this line keeps its previous value.
-                chkSNTPEnabled.Checked = CDbl(mobjConfigClass.GetAttributeValue("sntp", "enabled")) = 1
+                txtSNTPIPAddress.Text = mobjConfigClass.GetChildElementValue("sntp", "server")
+                txtSNTPPort.Text = mobjConfigClass.GetChildElementValue("sntp", "port")
+                ' An empty or non-numeric attribute reads as 0, so the box is unchecked.
+                chkSNTPEnabled.Checked = Val(mobjConfigClass.GetAttributeValue("sntp", "enabled")) = 1
                 txtSNTPIPAddress.Enabled = chkSNTPEnabled.Checked
                 txtSNTPPort.Enabled = chkSNTPEnabled.Checked
                 txtFanSpeed.Text = mobjConfigClass.GetElementValue("fanspeed").Trim

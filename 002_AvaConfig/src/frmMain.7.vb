@@ -430,7 +430,7 @@ Partial Public Class frmMain
         Dim dlgResult As System.Windows.Forms.DialogResult
         Try
             dlgSaveFile.InitialDirectory = _
-                CStr(dlgOpenFile.InitialDirectory = AppDomain.CurrentDomain.BaseDirectory)
+                AppDomain.CurrentDomain.BaseDirectory
             dlgResult = dlgSaveFile.ShowDialog(Me)
             If dlgResult = System.Windows.Forms.DialogResult.OK Then
                 ' Saves the config together with the current launcher tree to the chosen file. On

@@ -28,13 +28,13 @@ Public Class frmPreferences
             frmMain.g_AppSettings.RemotePassword = Me.txtPassword.Text
             frmMain.g_AppSettings.RemotePath = Me.txtRemotePath.Text
             frmMain.g_AppSettings.AutoLoadXMLFromXBOX = Me.chkAutoLoadXML.Checked
-            ' Runs only if every assignment above succeeded.
-            frmMain.g_AppSettings.SaveSettings()
+            ' Runs only if every assignment above succeeded. When saving fails, the dialog stays
+            ' open after the error box, so the edits can be saved again.
+            If frmMain.g_AppSettings.SaveSettings() = False Then Exit Sub
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            Exit Sub
         End Try
-        ' Closes even when saving failed, so after the error box the dialog's edits are gone, and
-        ' any fields already assigned stay changed in memory without being saved.
         Me.Close()
     End Sub
 

@@ -17,9 +17,18 @@ Public Class frmTestBed
     Private mFTP As Weltera.FTPTest
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' CInt throws if the port box does not hold a whole number.
-        mFTP = New FTPTest(Me.ipText.Text, Me.txtUsername.Text, Me.txtPass.Text, _
-         CInt(Me.txtPort.Text))
+        Try
+            ' A session already open is closed before the new login replaces it.
+            If Not mFTP Is Nothing Then
+                mFTP.FTP.Close()
+            End If
+            ' CInt throws if the port box does not hold a whole number; that and a refused
+            ' login are shown in a message box.
+            mFTP = New FTPTest(Me.ipText.Text, Me.txtUsername.Text, Me.txtPass.Text, _
+             CInt(Me.txtPort.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -32,7 +41,12 @@ Public Class frmTestBed
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.TextBox2.Text = mFTP.FTP.GetDirList()
+        Try
+            ' Before a login there is no session, and the error is shown like the other commands'.
+            Me.TextBox2.Text = mFTP.FTP.GetDirList()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click

@@ -9,10 +9,10 @@ Public Class ConfigDocTests
 
         Assert.True(doc.LoadXML("default.xml"))
 
-        ' System Settings: the form reads the first server and port, which must be SNTP's.
+        ' System Settings
         Assert.Equal("english", doc.GetElementValue("language"))
-        Assert.Equal("pool.ntp.org", doc.GetElementValue("server"))
-        Assert.Equal("123", doc.GetElementValue("port"))
+        Assert.Equal("pool.ntp.org", doc.GetChildElementValue("sntp", "server"))
+        Assert.Equal("123", doc.GetChildElementValue("sntp", "port"))
         Assert.Equal(1.0, CDbl(doc.GetAttributeValue("sntp", "enabled")))
         ' Network Settings, FTP Server, IRC/Telnet/News, Quick Start, Preferences
         Assert.Equal("dhcp", doc.GetAttributeValue("network", "type"))

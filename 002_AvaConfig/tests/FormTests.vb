@@ -1,3 +1,6 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Xml
 Imports Xunit
 
 Public Class FormTests
@@ -28,5 +31,49 @@ Public Class FormTests
         Click(bed, "Button3_Click")
 
         Assert.Null(FieldOf(bed, "mFTP"))
+    End Sub
+
+    <Fact>
+    Public Sub TestBedShowsABadPortAndAMissingLoginInAMessageBox()
+        Dim bed As New frmTestBed
+        bed.ipText.Text = "127.0.0.1"
+        bed.txtPort.Text = "port"
+
+        Assert.Equal(1, MessageBoxesDuring(Sub() Click(bed, "Button2_Click")))
+        Assert.Equal(1, MessageBoxesDuring(Sub() Click(bed, "Button1_Click")))
+        bed.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TimeServerBoxesShowTheTimeServerSection()
+        ' default.xml with the time server last, after the proxy's server and port, and its
+        ' enabled attribute empty.
+        Dim xml As New XmlDocument
+        xml.Load("default.xml")
+        Dim sntp As XmlElement = CType(xml.GetElementsByTagName("sntp").Item(0), XmlElement)
+        sntp.SetAttribute("enabled", "")
+        xml.DocumentElement.AppendChild(sntp)
+        Dim file As String = Path.GetTempFileName()
+        xml.Save(file)
+        Dim form As New frmMain
+        Assert.True(CType(FieldOf(form, "mobjConfigClass"), clsConfigDoc).LoadXML(file))
+
+        Assert.Equal(0, MessageBoxesDuring(Sub() form.GetType().GetMethod("RefreshForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)))
+
+        Assert.Equal("pool.ntp.org", form.txtSNTPIPAddress.Text)
+        Assert.Equal("123", form.txtSNTPPort.Text)
+        Assert.False(form.chkSNTPEnabled.Checked)
+        Assert.Equal("20", form.txtFanSpeed.Text)
+        form.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub CutKeyIsNotAMenuShortcut()
+        Dim form As New frmMain
+        Dim handled As Object = form.GetType().GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).
+            Invoke(form, New Object() {New Message, Keys.Control Or Keys.X})
+
+        Assert.False(CBool(handled))
+        form.Dispose()
     End Sub
 End Class

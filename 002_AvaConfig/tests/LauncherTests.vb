@@ -63,6 +63,22 @@ Public Class LauncherTests
     End Sub
 
     <Fact>
+    Public Sub NamesAndPathsWithMarkupCharactersKeepTheMenuWellFormed()
+        Dim launcher As clsLauncher = LoadDefaultMenu(New clsConfigDoc)
+        Dim games As clsLauncherNode = Child(launcher.RootNode, 3)
+        games.Name = "Games & ""Demos"""
+        Child(games, 1).Path.Location = "E:\<Racer>\default.xbe"
+        Child(launcher.RootNode, 4).Path.Location = "F:\Apps & Tools"
+
+        Dim menu As New XmlDocument
+        menu.LoadXml(launcher.RootNode.GetNodeAsXML)
+
+        Assert.Equal("Games & ""Demos""", menu.SelectSingleNode("/menu/list/@name").Value)
+        Assert.Equal("E:\<Racer>\default.xbe", menu.SelectSingleNode("/menu/list/item/@path").Value)
+        Assert.Equal("F:\Apps & Tools", menu.SelectSingleNode("/menu/path").InnerText)
+    End Sub
+
+    <Fact>
     Public Sub NewItemUnderAListCanBeDraggedToTheRoot()
         Dim form As New frmMain
         Dim launcher As clsLauncher = CType(FieldOf(form, "mobjLauncher"), clsLauncher)

@@ -14,6 +14,31 @@ Module TestSupport
         target.GetType().GetMethod(handlerName, ANY_INSTANCE).Invoke(target, New Object() {target, EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Runs the action, answering each message box it shows with OK; returns how many it showed.
+    ''' </summary>
+    Public Function MessageBoxesDuring(ByVal action As Action) As Integer
+        Dim answered As New List(Of Form)
+        Dim watcher As New Timer
+        watcher.Interval = 100
+        AddHandler watcher.Tick, Sub()
+                                     For Each box As Form In Application.OpenForms
+                                         If box.Modal AndAlso Not answered.Contains(box) Then
+                                             answered.Add(box)
+                                             box.DialogResult = DialogResult.OK
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+        watcher.Start()
+        Try
+            action()
+        Finally
+            watcher.Dispose()
+        End Try
+        Return answered.Count
+    End Function
+
     Public Function FieldOf(ByVal target As Object, ByVal fieldName As String) As Object
         Return target.GetType().GetField(fieldName, ANY_INSTANCE).GetValue(target)
     End Function
