@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Xml
 Imports Xunit
 
@@ -58,7 +57,7 @@ Public Class FormTests
         Dim form As New frmMain
         Assert.True(CType(FieldOf(form, "mobjConfigClass"), clsConfigDoc).LoadXML(file))
 
-        Assert.Equal(0, MessageBoxesDuring(Sub() form.GetType().GetMethod("RefreshForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)))
+        Assert.Equal(0, MessageBoxesDuring(Sub() CallMethod(form, "RefreshForm")))
 
         Assert.Equal("pool.ntp.org", form.txtSNTPIPAddress.Text)
         Assert.Equal("123", form.txtSNTPPort.Text)
@@ -70,10 +69,7 @@ Public Class FormTests
     <Fact>
     Public Sub CutKeyIsNotAMenuShortcut()
         Dim form As New frmMain
-        Dim handled As Object = form.GetType().GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).
-            Invoke(form, New Object() {New Message, Keys.Control Or Keys.X})
-
-        Assert.False(CBool(handled))
+        Assert.False(CBool(CallMethod(form, "ProcessCmdKey", New Message, Keys.Control Or Keys.X)))
         form.Dispose()
     End Sub
 End Class

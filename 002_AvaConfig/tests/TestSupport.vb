@@ -11,8 +11,12 @@ Module TestSupport
     Private Const ANY_INSTANCE As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     Public Sub Click(ByVal target As Object, ByVal handlerName As String)
-        target.GetType().GetMethod(handlerName, ANY_INSTANCE).Invoke(target, New Object() {target, EventArgs.Empty})
+        CallMethod(target, handlerName, target, EventArgs.Empty)
     End Sub
+
+    Public Function CallMethod(ByVal target As Object, ByVal methodName As String, ByVal ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(methodName, ANY_INSTANCE).Invoke(target, args)
+    End Function
 
     ''' <summary>
     ''' Runs the action, answering each message box it shows with OK; returns how many it showed.
