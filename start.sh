@@ -3,8 +3,8 @@
 # (stubs/console.py), both inside one private network namespace. Needs a DISPLAY.
 set -e
 cd "$(dirname "$0")"
-dotnet build 002_AvaConfig/src/AvaConfig.vbproj -nologo -v q
-BIN=002_AvaConfig/src/bin/Debug/net48
+dotnet build AvaConfig/AvaConfig.vbproj -nologo -v q
+BIN=AvaConfig/bin/Debug/net48
 # The program dials only the connections in connections.xml: point a new one at the stand-in.
 [ -f $BIN/connections.xml ] || cat > $BIN/connections.xml <<XML
 <Connections>

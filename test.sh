@@ -3,8 +3,8 @@
 # (stubs/console.py), all inside one private network namespace. Exits non-zero on any failure.
 set -e
 cd "$(dirname "$0")"
-dotnet build 001_Weltera/tests/Weltera.Tests.csproj -nologo -v q
-dotnet build 002_AvaConfig/tests/AvaConfig.Tests.vbproj -nologo -v q
+dotnet build Weltera.Tests/Weltera.Tests.csproj -nologo -v q
+dotnet build AvaConfig.Tests/AvaConfig.Tests.vbproj -nologo -v q
 
 exec unshare -n sh -c '
   ip link set lo up
@@ -16,7 +16,7 @@ exec unshare -n sh -c '
   until grep -q "^Stand-in console on" $CONSOLE_LOG; do sleep 0.2; done
   RUNNER=$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
   STATUS=0
-  for t in 001_Weltera/tests/bin/Debug/net48/Weltera.Tests.dll 002_AvaConfig/tests/bin/Debug/net48/AvaConfig.Tests.dll; do
+  for t in Weltera.Tests/bin/Debug/net48/Weltera.Tests.dll AvaConfig.Tests/bin/Debug/net48/AvaConfig.Tests.dll; do
     # A message box would wait for ever under Xvfb: the timeout turns that into a failure.
     (cd $(dirname $t) && xvfb-run -a timeout 600 mono $RUNNER $(basename $t)) || STATUS=1
   done

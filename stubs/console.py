@@ -20,7 +20,7 @@ from pyftpdlib.handlers import FTPHandler, proto_cmds
 from pyftpdlib.servers import FTPServer
 
 HERE = os.path.dirname(os.path.abspath(__file__))
-SETTINGS = os.path.join(HERE, '..', '002_AvaConfig', 'src', 'default.xml')
+SETTINGS = os.path.join(HERE, '..', 'AvaConfig', 'default.xml')
 EEPROM = os.path.join('E', 'TDATA', '080299ff', 'EEPROM_BACKUP.BIN')
 PING_PORT = 4905
 
