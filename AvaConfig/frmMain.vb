@@ -1,6 +1,8 @@
 Option Explicit On 
 
 Imports System.XML
+Imports Avalon.XboxFTP
+Imports Avalon.XboxManagement
 
 
 Partial Public Class frmMain
