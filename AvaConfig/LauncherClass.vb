@@ -60,7 +60,7 @@ Public Class clsLauncherNode
             If Path.ScanLevel = 2 Then
               strXML &= " scanlevel=""2"""
             End If
-          strXML  &=  ">" & System.Security.SecurityElement.Escape(Me.Path.Location.ToString.Trim) & "</path>" & vbNewLine
+          strXML  &=  ">" & System.Security.SecurityElement.Escape(Me.Path.Location.Trim) & "</path>" & vbNewLine
         Case sLauncherNodeType.sltList
           strXML = "<list name=""" & System.Security.SecurityElement.Escape(Me.Name) & """>" & vbNewLine
           If Me.ChildNodes.Count > 0 Then

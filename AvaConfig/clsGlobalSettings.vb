@@ -129,7 +129,7 @@ Public Class clsGlobalSettings
             ' is left with no tables and Tables(0) will throw.
             mConnectionDataSet = New DataSet
             mConnectionDataSet.ReadXml(GetEXEPath() & STR_CONNECTION_FILENAME)
-            AddHandler DirectCast(mConnectionDataSet.Tables(0), DataTable).RowChanging, AddressOf Connection_Selected
+            AddHandler mConnectionDataSet.Tables(0).RowChanging, AddressOf Connection_Selected
             LoadConnections = True
         Catch ex As Exception
             LoadConnections = False
@@ -185,7 +185,7 @@ Public Class clsGlobalSettings
                 dr.AcceptChanges()
             End If
             'addhandler
-            AddHandler DirectCast(mConnectionDataSet.Tables(0), DataTable).RowChanging, AddressOf Connection_Selected
+            AddHandler mConnectionDataSet.Tables(0).RowChanging, AddressOf Connection_Selected
             CreateNewConnections = True
         Catch ex As Exception
             CreateNewConnections = False

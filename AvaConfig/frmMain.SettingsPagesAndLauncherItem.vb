@@ -411,9 +411,9 @@ Partial Public Class frmMain
 
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         Dim objAbout As New frmAbout
-        objAbout.SetAppName("AvaConfig".ToString)
-        objAbout.SetVersionInfo("1.1".ToString, "0.48.64".ToString)
-        objAbout.SetPropsInfo("Coded by John Doe and Jane Roe".ToString)
+        objAbout.SetAppName(clsGlobalSettings.APP_NAME)
+        objAbout.SetVersionInfo(clsGlobalSettings.VERSION_INFO, clsGlobalSettings.AVA_VERSION_INFO)
+        objAbout.SetPropsInfo("Coded by John Doe and Jane Roe")
         objAbout.ShowDialog(Me)
     End Sub
 
