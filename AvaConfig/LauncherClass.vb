@@ -120,7 +120,6 @@ Public Class clsLauncherNode
   End Function
   Public Function MoveChildUp(ByVal strID As String) As Boolean
     Try
-    Dim lFollowNode As clsLauncherNode
     For i = 1 To Me.ChildNodes.Count
       Dim lChildNode As clsLauncherNode = CType(ChildNodes.Item(i), clsLauncherNode)
       If lChildNode.ID = strID Then
@@ -132,8 +131,6 @@ Public Class clsLauncherNode
           ChildNodes.Add(lChildNode, lChildNode.ID, i - 1)
         End If
         Exit For
-      Else
-        lFollowNode = lChildNode
       End If
     Next
 
@@ -143,7 +140,6 @@ Public Class clsLauncherNode
   End Function
   Public Function MoveChildDown(ByVal strID As String) As Boolean
     Try
-      Dim lPrecedingNode As clsLauncherNode
       For i = 1 To Me.ChildNodes.Count
         Dim lChildNode As clsLauncherNode = CType(ChildNodes.Item(i), clsLauncherNode)
         If lChildNode.ID = strID Then
@@ -158,8 +154,6 @@ Public Class clsLauncherNode
             ChildNodes.Add(lChildNode, lChildNode.ID, i + 1)
           End If
           Exit For
-        Else
-          lPrecedingNode = lChildNode
         End If
 
       Next

@@ -179,23 +179,6 @@ Public Class clsLauncher
 		Try
 			Dim objTNode As Windows.Forms.TreeNode
 
-			Dim objTypeText As Object
-			Select Case aNodeToAdd.Type
-				Case clsLauncherNode.sLauncherNodeType.sltItemPreset
-					objTypeText = "PRESET"
-				Case clsLauncherNode.sLauncherNodeType.sltItemXBE
-					objTypeText = "XBE ITEM"
-				Case clsLauncherNode.sLauncherNodeType.sltList
-					objTypeText = "LIST"
-				Case clsLauncherNode.sLauncherNodeType.sltPath
-					objTypeText = "PATH"
-				Case clsLauncherNode.sLauncherNodeType.sltROOT
-					objTypeText = "ROOT"
-				Case Else
-					objTypeText = "UNKNOWN"
-			End Select
-
-
 			' Path nodes are always named "path", so the location is shown instead to tell them
 			' apart.
 			If aNodeToAdd.Type = clsLauncherNode.sLauncherNodeType.sltPath Then
@@ -212,23 +195,18 @@ Public Class clsLauncher
 					objTNode.SelectedImageIndex = 7
 					objTNode.ImageIndex = 7
 				Case clsLauncherNode.sLauncherNodeType.sltItemXBE
-					objTypeText = "XBE ITEM"
 					objTNode.SelectedImageIndex = 6
 					objTNode.ImageIndex = 6
 				Case clsLauncherNode.sLauncherNodeType.sltList
-					objTypeText = "LIST"
 					objTNode.SelectedImageIndex = 4
 					objTNode.ImageIndex = 4
 				Case clsLauncherNode.sLauncherNodeType.sltPath
-					objTypeText = "PATH"
 					objTNode.SelectedImageIndex = 5
 					objTNode.ImageIndex = 5
 				Case clsLauncherNode.sLauncherNodeType.sltROOT
-					objTypeText = "ROOT"
 					objTNode.SelectedImageIndex = 0
 					objTNode.ImageIndex = 0
 				Case Else
-					objTypeText = "UNKNOWN"
 					objTNode.SelectedImageIndex = 8
 					objTNode.ImageIndex = 8
 			End Select

@@ -107,11 +107,9 @@ Partial Public Class frmMain
     'Handles cmdEditXML.Click
     Private Sub cmdEditXML_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdEditXML.Click
         Dim objXMLDebug As frmXMLDebug
-        Dim objMainLauncherNode As clsLauncherNode
         objXMLDebug = New frmXMLDebug
-        objMainLauncherNode = mobjLauncher.RootNode
         ' Shows the whole menu tree as XML, generated from the root launcher node.
-        objXMLDebug.DisplayText(objMainLauncherNode.GetNodeAsXML)
+        objXMLDebug.DisplayText(mobjLauncher.RootNode.GetNodeAsXML)
         objXMLDebug.ShowDialog(Me)
     End Sub
 

@@ -73,12 +73,6 @@ namespace Weltera
 		private EndPoint remoteEndPoint = null;
 		private StateObject socketState = null;
 
-	    /// <summary>
-	    /// asyncBuffer is not used by the receive path, which reads into socketState.buffer.
-	    /// </summary>
-	    private byte[] asyncBuffer = new byte[2048];
-
-
 		public AvaTools()
 		{
 			// Create a UDP/IP socket for broadcasting.
@@ -94,8 +88,7 @@ namespace Weltera
 			remoteEndPoint = remoteIPEndPoint;
 			
 			// instantiate endpoint for sending
-			IPEndPoint broadcastEP = new IPEndPoint(IPAddress.Broadcast, icPingPort);
-			avaEndPoint = broadcastEP;
+			avaEndPoint = new IPEndPoint(IPAddress.Broadcast, icPingPort);
 			// Bind the listener on the broadcast socket. You MUST bind the udp code too for it to work
 			avaSocket.Bind(localEndPoint);
 			// Set broadcast option

@@ -39,9 +39,7 @@ namespace Weltera
 		{
 			try 
 			{
-				string[] dirList = ftp.GetDirListA();
-
-				return dirList;
+				return ftp.GetDirListA();
 			} 
 			catch (Exception e) 
 			{
