@@ -129,7 +129,7 @@ Public Class clsGlobalSettings
             ' is left with no tables and Tables(0) will throw.
             mConnectionDataSet = New DataSet
             mConnectionDataSet.ReadXml(GetEXEPath() & STR_CONNECTION_FILENAME)
-            AddHandler mConnectionDataSet.Tables(0).RowChanging, AddressOf Connection_Selected
+            AddHandler mConnectionDataSet.Tables(0).RowChanging, AddressOf Connection_RowChanging
             LoadConnections = True
         Catch ex As Exception
             LoadConnections = False
@@ -185,7 +185,7 @@ Public Class clsGlobalSettings
                 dr.AcceptChanges()
             End If
             'addhandler
-            AddHandler mConnectionDataSet.Tables(0).RowChanging, AddressOf Connection_Selected
+            AddHandler mConnectionDataSet.Tables(0).RowChanging, AddressOf Connection_RowChanging
             CreateNewConnections = True
         Catch ex As Exception
             CreateNewConnections = False
@@ -198,7 +198,7 @@ Public Class clsGlobalSettings
         End Get
     End Property
 
-    Private Sub Connection_Selected(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+    Private Sub Connection_RowChanging(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
 
     End Sub
 End Class

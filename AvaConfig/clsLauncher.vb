@@ -26,7 +26,7 @@ Public Class clsLauncher
 		Dim ScanLevel As Integer
 	End Structure
 
-#Region "asd"
+#Region "NODE LOADING"
 
 
 	''' <summary>
@@ -262,13 +262,13 @@ Public Class clsLauncher
 			If mclsRootNode.ID = strID Then
 				Return mclsRootNode
 			End If
-			Return IsNodeIt(strID, mclsRootNode)
+			Return FindNodeInSubtree(strID, mclsRootNode)
 		Catch ex As Exception
 			MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
 		End Try
 	End Function
 
-	Private Function IsNodeIt(ByVal strID As String, ByVal aNode As clsLauncherNode) As clsLauncherNode
+	Private Function FindNodeInSubtree(ByVal strID As String, ByVal aNode As clsLauncherNode) As clsLauncherNode
 		Try
 			If aNode.ID = strID Then
 				Return aNode
@@ -276,7 +276,7 @@ Public Class clsLauncher
 				If aNode.ChildNodes.Count > 0 Then
 					Dim CheckingNode As clsLauncherNode
 					For Each Node As clsLauncherNode In aNode.ChildNodes
-						CheckingNode = IsNodeIt(strID, Node)
+						CheckingNode = FindNodeInSubtree(strID, Node)
 						If Not CheckingNode Is Nothing Then
 							Return CheckingNode
 						End If

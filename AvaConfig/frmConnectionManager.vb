@@ -13,7 +13,7 @@ Public Class frmConnectionManager
 
     End Sub
 
-    Private mIPPrefix As Object = 1
+    Private mIPSuffix As Object = 1
 
     Private mDataSet As DataSet
     Private mGlobalSettings As clsGlobalSettings
@@ -25,13 +25,13 @@ Public Class frmConnectionManager
         lDT = mDataSet.Tables(0)
         lDR = lDT.NewRow
         lDR.Item("Description") = "New Connection"
-        lDR.Item("XBoxIP") = "192.168.0." & mIPPrefix
+        lDR.Item("XBoxIP") = "192.168.0." & mIPSuffix
         lDR.Item("Port") = "21"
         lDR.Item("Path") = "C:"
         lDR.Item("Username") = "xbox"
         lDR.Item("Password") = "xbox"
         lDT.Rows.Add(lDR)
-        mIPPrefix += 1
+        mIPSuffix += 1
 
     End Sub
 

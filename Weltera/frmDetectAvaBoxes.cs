@@ -428,7 +428,7 @@ namespace Weltera
 		// 
 		// button1_Click()
 		// 
-		// Test function to check AvaTools.DecodeReply function.
+		// Test function to check how ConnectionFoundEventArgs parses a reply.
 		// 
 		//*********************************************************************
 		private void button1_Click(object sender, System.EventArgs e)
