@@ -326,7 +326,7 @@ Partial Public Class frmMain
 
             'copy current weltera.xml from the xbox
             'lngResult will = 0 if succesfull. If it is an error code it will be the Weltera.FTPExceptionConstants value
-            lngResult = Weltera.AvaCommonFunctions.GetXMLSettingsFromXBox(g_AppSettings.GetEXEPath & STR_TMP_FILENAME, g_AppSettings.RemotePath & "/weltera.xml", g_AppSettings.RemoteUsername, g_AppSettings.RemotePassword, g_AppSettings.RemoteIP, CInt(g_AppSettings.RemotePort))
+            lngResult = Weltera.AvaCommonFunctions.GetXMLSettingsFromXBox(g_AppSettings.GetEXEPath & STR_TMP_FILENAME, g_AppSettings.RemotePath & "/" & STR_AVACONFIGXML_FILENAME, g_AppSettings.RemoteUsername, g_AppSettings.RemotePassword, g_AppSettings.RemoteIP, CInt(g_AppSettings.RemotePort))
             ' Zero means the file was copied. The two error codes tested below get a message. Any
             ' other nonzero code falls through with no message, and the Finally block still closes
             ' the status form.

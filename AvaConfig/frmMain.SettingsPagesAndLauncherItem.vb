@@ -528,8 +528,7 @@ Partial Public Class frmMain
         ' Tag holds the launcher node ID. An ID that isn't found leaves mobjCurrentLauncherNode
         ' and the panel as they were.
         objLauncherNode = mobjLauncher.GetNodeByID(CStr(tvLauncherItems.SelectedNode.Tag))
-        If objLauncherNode Is Nothing Then
-        Else
+        If Not objLauncherNode Is Nothing Then
             mobjCurrentLauncherNode = objLauncherNode
             RefreshSelectedNode(objLauncherNode)
             lblSelectedTreeNode.Text = ("Selected Node ID: " & tvLauncherItems.SelectedNode.Tag) & " Name:" & objLauncherNode.Name

@@ -56,7 +56,7 @@ Public Class frmPreferences
         Dim AutoDetectSettings As Weltera.AvaBoxSettings = Weltera.AvaCommonFunctions.AutoDetectAvaBoxes(Me)
         ' Nothing means no console was chosen. The remote path and auto-load option are never
         ' filled from detection, so they keep their current values.
-        If (AutoDetectSettings Is Nothing = False) Then
+        If Not AutoDetectSettings Is Nothing Then
             Me.txtRemoteIP.Text = AutoDetectSettings.IP
             Me.txtPassword.Text = AutoDetectSettings.Password
             Me.txtUsername.Text = AutoDetectSettings.Username
