@@ -5,7 +5,6 @@ Imports System.Xml
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    'Handles cmdLauncherNew.Click
     Private Sub cmdLauncherNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLauncherNew.Click
         Try
             Dim objCurrentNode As TreeNode 'new node
@@ -43,7 +42,6 @@ Partial Public Class frmMain
     End Sub
 
     'Called by option buttons allowing you to specify this is an weltera link or a preset link
-    'Handles optLauncherItemXBE.CheckedChanged
     Private Sub optLauncherItemXBE_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optLauncherItemXBE.CheckedChanged
         ' Nothing is written while mblnIsRefreshingNode is set. Setting the radio buttons while
         ' showing a node then cannot change that node's type.
@@ -59,7 +57,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    'Handles cmdLauncherDelete.Click
     Private Sub cmdLauncherDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLauncherDelete.Click
         Try
             ' The root is never deleted.
@@ -80,7 +77,6 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    'Handles optLauncherItemScanFolder.CheckedChanged
     Private Sub optLauncherItemScanFolder_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optLauncherItemScanFolder.CheckedChanged
         If Not Me.mobjCurrentLauncherNode Is Nothing AndAlso Not Me.mblnIsRefreshingNode Then
             With Me.mobjCurrentLauncherNode
@@ -96,7 +92,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    'Handles MenuItem13.Click
     Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
         Dim objPref As frmPreferences
         objPref = New frmPreferences
@@ -104,7 +99,6 @@ Partial Public Class frmMain
         objPref = Nothing
     End Sub
 
-    'Handles cmdEditXML.Click
     Private Sub cmdEditXML_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdEditXML.Click
         Dim objXMLDebug As frmXMLDebug
         objXMLDebug = New frmXMLDebug
@@ -114,7 +108,6 @@ Partial Public Class frmMain
     End Sub
 
 
-    'Handles cmdLaunchItemMoveUp.Click
     Private Sub cmdLaunchItemMoveUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLaunchItemMoveUp.Click
         Dim lngOldPos As Integer
         Dim objSelectedNode As TreeNode
@@ -142,7 +135,6 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    'Handles cmdLaunchItemMoveDown.Click
     Private Sub cmdLaunchItemMoveDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLaunchItemMoveDown.Click
         Dim lngOldPos As Integer
         Dim objSelectedNode As TreeNode
@@ -167,7 +159,6 @@ Partial Public Class frmMain
 
     'IRC Config page
 
-    'Handles txtIRCServer.TextChanged
     Private Sub txtIRCServer_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIRCServer.TextChanged
         ' Each keystroke writes straight into the config and refreshes the form. While
         ' mblnIsRefreshing is set the write is skipped, so filling controls from the config does
@@ -178,7 +169,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    'Handles txtIRCNick.TextChanged
     Private Sub txtIRCNick_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIRCNick.TextChanged
         If Not mblnIsRefreshing Then
             mobjConfigClass.SetChildElementValue("irc", "nick", Me.txtIRCNick.Text)
@@ -186,7 +176,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    'Handles txtIRCAlternateNick.TextChanged
     Private Sub txtIRCAlternateNick_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIRCAlternateNick.TextChanged
         If Not mblnIsRefreshing Then
             mobjConfigClass.SetChildElementValue("irc", "altnick", Me.txtIRCAlternateNick.Text)
@@ -197,7 +186,6 @@ Partial Public Class frmMain
 
     'Telnet Config page
 
-    'Handles txtTelnetServer.TextChanged
     Private Sub txtTelnetServer_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTelnetServer.TextChanged
         If Not mblnIsRefreshing Then
             mobjConfigClass.SetChildElementValue("telnet", "server", Me.txtTelnetServer.Text)
@@ -209,7 +197,6 @@ Partial Public Class frmMain
 
 
 
-    'Handles txtFTPUserName.TextChanged
     Private Sub txtFTPUserName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFTPUserName.TextChanged
         If Not mblnIsRefreshing Then
             ' FTP credentials are attributes ("name", "password") on the "user" element, not child
@@ -219,7 +206,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    'Handles txtFTPPassword.TextChanged
     Private Sub txtFTPPassword_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFTPPassword.TextChanged
         If Not mblnIsRefreshing Then
             mobjConfigClass.SetAttributeValue("user", "password", Me.txtFTPPassword.Text)
@@ -228,7 +214,6 @@ Partial Public Class frmMain
     End Sub
 
 
-    'Handles chkAllowVideoSwitching.Click
     Private Sub chkAllowVideoSwitching_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAllowVideoSwitching.Click
         ' This handles Click, so setting Checked from code never prompts. The user's answer
         ' overrides the state the click just produced.
@@ -240,7 +225,6 @@ Partial Public Class frmMain
     End Sub
 
 
-    'Handles chkNewsfeedEnabled.CheckedChanged
     Private Sub chkNewsfeedEnabled_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNewsfeedEnabled.CheckedChanged
         If Not mblnIsRefreshing Then
             If Me.chkNewsfeedEnabled.Checked Then
@@ -258,7 +242,6 @@ Partial Public Class frmMain
         Me.txtNewsFeedSource3.Enabled = Me.chkNewsfeedEnabled.Checked
     End Sub
 
-    'Handles txtNewsfeedSource1.TextChanged
     Private Sub txtNewsfeedSource1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNewsfeedSource1.TextChanged
         If Not mblnIsRefreshing Then
             ' Index 0, 1 and 2 address the first, second and third "url" child of "newsfeed".
@@ -267,7 +250,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    'Handles txtNewsFeedSource2.TextChanged
     Private Sub txtNewsFeedSource2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNewsFeedSource2.TextChanged
         If Not mblnIsRefreshing Then
             mobjConfigClass.SetIndexedChildAttributeValue("newsfeed", "url", 1, Me.txtNewsFeedSource2.Text)
@@ -275,7 +257,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    'Handles txtNewsFeedSource3.TextChanged
     Private Sub txtNewsFeedSource3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNewsFeedSource3.TextChanged
         If Not mblnIsRefreshing Then
             mobjConfigClass.SetIndexedChildAttributeValue("newsfeed", "url", 2, Me.txtNewsFeedSource3.Text)
@@ -285,13 +266,11 @@ Partial Public Class frmMain
 
 #Region " Shoutcast tab"
 
-    'Handles TabControl.SelectedIndexChanged
     Private Sub TabControl_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl.SelectedIndexChanged
 
     End Sub
 
 
-    'Handles tvShoutcast.AfterSelect
     Private Sub tvShoutcast_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvShoutcast.AfterSelect
         Dim objSelectedNode As clsSCNode
         Try
@@ -308,7 +287,6 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    'Handles mniLoadSettingsFromXBOX.Click
     Private Sub mniLoadSettingsFromXBOX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniLoadSettingsFromXBOX.Click
         Dim objFrmStatus As frmStatus
         Dim lngResult As Integer
@@ -369,7 +347,6 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    'Handles cmdSendToXbox.Click
     Private Sub cmdSendToXbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSendToXbox.Click
         Dim lngResult As Integer
         Try
@@ -417,7 +394,6 @@ Partial Public Class frmMain
     End Sub
 
     'Sets the url in the shoutcast xbox options file
-    'Handles cmdSetShoutcastStream.Click
     Private Sub cmdSetShoutcastStream_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetShoutcastStream.Click
         Dim objSelectedNode As clsSCNode
         Dim strarrURLs() As String
@@ -448,12 +424,10 @@ Partial Public Class frmMain
 
 #End Region
 
-    'Handles mniSaveSettingsToXBOX.Click
     Private Sub mniSaveSettingsToXBOX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniSaveSettingsToXBOX.Click
         Me.cmdSendToXbox_Click(sender, e)
     End Sub
 
-    'Handles mniFetchEEPROM.Click
     Private Sub mniFetchEEPROM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mniFetchEEPROM.Click
         Dim strEEPROMPath As String
         Dim lngResult As Integer
@@ -485,7 +459,6 @@ Partial Public Class frmMain
 
     End Sub
 
-    'Handles cmdFetchEEPROM.Click
     Private Sub cmdFetchEEPROM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFetchEEPROM.Click
         Me.mniFetchEEPROM_Click(sender, e)
     End Sub
@@ -511,27 +484,22 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    'Handles optBGMusicDisabled.CheckedChanged
     Private Sub optBGMusicDisabled_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optBGMusicDisabled.CheckedChanged
         UpdateBGMusicOptions()
     End Sub
 
-    'Handles optBGMusic2.CheckedChanged
     Private Sub optBGMusic2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optBGMusic2.CheckedChanged
         UpdateBGMusicOptions()
     End Sub
 
-    'Handles optBGMusic3.CheckedChanged
     Private Sub optBGMusic3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optBGMusic3.CheckedChanged
         UpdateBGMusicOptions()
     End Sub
 
-    'Handles optBGMusic4.CheckedChanged
     Private Sub optBGMusic4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optBGMusic4.CheckedChanged
         UpdateBGMusicOptions()
     End Sub
 
-    'Handles MenuItem3.Click
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         Dim objTestBed As frmTestBed
         objTestBed = New frmTestBed
@@ -636,7 +604,6 @@ Partial Public Class frmMain
     End Function
 
 
-    'Handles MenuItem5.Click
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         Dim objConnectionManager As frmConnectionManager
         objConnectionManager = New frmConnectionManager
@@ -649,17 +616,14 @@ Partial Public Class frmMain
         Me.cmdSendToXbox.Enabled = (g_AppSettings.ConnectionCount > 0)
     End Sub
 
-    'Handles Button2.Click
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.MenuItem5_Click(sender, e)
     End Sub
 
-    'Handles cmdLoadXMLFromCurrentConnection.Click
     Private Sub cmdLoadXMLFromCurrentConnection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoadXMLFromCurrentConnection.Click
         Me.mniLoadSettingsFromXBOX_Click(sender, e)
     End Sub
 
-    'Handles cboActiveConnection.SelectedIndexChanged
     Private Sub cboActiveConnection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboActiveConnection.SelectedIndexChanged
         ' The combo's index is the connection row used by every transfer. It is -1 when nothing is
         ' selected.
