@@ -55,8 +55,8 @@ namespace Weltera
 
 			try 
 			{
-				// The meaning of the two flags is defined by FtpClient; a download failure is
-				// reported as a missing config rather than a transfer error.
+				// Binary mode, no resume; a download failure is reported as a missing config
+				// rather than a transfer error.
 				ftp.Download(strRemoteFileName, strLocalFileName, true, false);
 			} 
 			catch (Exception) 
@@ -150,8 +150,7 @@ namespace Weltera
 
 			try 
 			{ 
-				// Uses a larger value for the fourth argument than the other calls, which pass 3
-				// or 5.
+				// A 10-second timeout, longer than the 3 or 5 seconds of the other calls.
 				ftp = new FtpClient(strIP, strUsername, strPassword, 10, intPort);
 			} 
 			catch (Exception) 
